@@ -154,7 +154,7 @@ Public Class MainForm
         Try
             ' Input and output both use Shift_JIS. Any read error returns Nothing, which DoSearch
             ' reports as an input file failure.
-            Using reader As New StreamReader(path, Text.Encoding.GetEncoding("shift_jis"))
+            Using reader As New StreamReader(path, System.Text.Encoding.GetEncoding("shift_jis"))
                 Using csv As New Act.VisualBasic.Utilities.CsvIO.CsvReader(reader, False, Act.VisualBasic.Utilities.CsvIO.Delimiter.Comma, Act.VisualBasic.Utilities.CsvIO.QuotationMark.Double)
                     records = csv.ReadAllRecords()
                 End Using
@@ -192,7 +192,7 @@ Public Class MainForm
         Try
             ' False replaces any existing file; the user has already confirmed this in
             ' ValidateSettings.
-            Using writer As New StreamWriter(path, False, Text.Encoding.GetEncoding("shift_jis"))
+            Using writer As New StreamWriter(path, False, System.Text.Encoding.GetEncoding("shift_jis"))
                 Using csv As New Act.VisualBasic.Utilities.CsvIO.CsvWriter(writer)
                     For Each item As GCService.SearchAddressItem In items
                         ' Output columns are name, address, longitude and latitude, with longitude
