@@ -89,6 +89,7 @@ Public Class StubServer
             Case "SearchAddress"
                 result = SearchAddress(user, request)
                 outputs.Add(request.Element(ns + "Items"))
+                outputs.Add(New XElement(ns + "GeoInfo"))
             Case "GetGCWSMessage"
                 result = GetMessage(CInt(request.Element(ns + "MsgNumber")))
             Case Else
@@ -138,7 +139,9 @@ Public Class StubServer
     End Function
 
     Private Shared Function ReadRows(ByVal path As String) As List(Of String())
-        Return IO.File.ReadAllLines(path, Text.Encoding.UTF8).Skip(1).Select(Function(line) line.Split(","c)).ToList()
+        ' Lines starting with # are comments; the first other line names the columns.
+        Return IO.File.ReadAllLines(path, Text.Encoding.UTF8).Where(Function(line) Not line.StartsWith("#")).Skip(1) _
+                 .Select(Function(line) line.Split(","c)).ToList()
     End Function
 
 End Class
