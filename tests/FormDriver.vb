@@ -86,12 +86,12 @@ Friend Module FormDriver
     ''' Writes the lines to a new Shift_JIS file and returns its path.
     ''' </summary>
     Public Function WriteInput(ParamArray lines As String()) As String
-        Dim inputPath = NewOutputPath()
+        Dim inputPath = NewCsvPath()
         File.WriteAllLines(inputPath, lines, Text.Encoding.GetEncoding("shift_jis"))
         Return inputPath
     End Function
 
-    Public Function NewOutputPath() As String
+    Public Function NewCsvPath() As String
         Return Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".csv")
     End Function
 

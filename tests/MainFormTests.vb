@@ -4,17 +4,15 @@ Public Class MainFormTests
     Public Sub StartShowsTheDefaultUrlOrTheSavedSettings()
         RunForm(Sub(form)
                     Assert.Equal(CalcSettings.DefaultAdminUrl, Find(Of TextBox)(form, "textBoxAdminServerUrl").Text)
-                End Sub)
 
-        RunForm(Sub(unused)
                     Dim saved As New UserSettings() With {.UserID = "user1", .AdminUrl = "http://localhost/admin.asmx", .InputFilePath = "/data/in.csv", .OutputFilePath = "/data/out.csv"}
                     saved.Save(UserSettings.SettingFilePath)
-                    Using form As New MainForm()
-                        form.Show()
-                        Assert.Equal("user1", Find(Of TextBox)(form, "textBoxUserId").Text)
-                        Assert.Equal("http://localhost/admin.asmx", Find(Of TextBox)(form, "textBoxAdminServerUrl").Text)
-                        Assert.Equal("/data/in.csv", Find(Of TextBox)(form, "textBoxInputFilePath").Text)
-                        Assert.Equal("/data/out.csv", Find(Of TextBox)(form, "textBoxOutputFilePath").Text)
+                    Using second As New MainForm()
+                        second.Show()
+                        Assert.Equal("user1", Find(Of TextBox)(second, "textBoxUserId").Text)
+                        Assert.Equal("http://localhost/admin.asmx", Find(Of TextBox)(second, "textBoxAdminServerUrl").Text)
+                        Assert.Equal("/data/in.csv", Find(Of TextBox)(second, "textBoxInputFilePath").Text)
+                        Assert.Equal("/data/out.csv", Find(Of TextBox)(second, "textBoxOutputFilePath").Text)
                     End Using
                 End Sub)
     End Sub

@@ -8,7 +8,7 @@ Public Class SearchTests
     Public Sub SearchWritesTheCoordinatesOfEveryLineInBatches()
         StartStub()
         Dim inputPath = WriteInput("山田,東京都千代田区丸の内1-1", """鈴木, 一郎"",大阪府大阪市北区梅田", "田中,不明な住所")
-        Dim outputPath = NewOutputPath()
+        Dim outputPath = NewCsvPath()
         Dim results As String() = Nothing
         RunForm(Sub(form)
                     Fill(form, "test", "test123", inputPath, outputPath)
@@ -26,7 +26,7 @@ Public Class SearchTests
     <Fact>
     Public Sub WrongPasswordShowsThatTheUserInformationFailed()
         StartStub()
-        Dim outputPath = NewOutputPath()
+        Dim outputPath = NewCsvPath()
         RunForm(Sub(form)
                     Fill(form, "test", "wrong", WriteInput("山田,東京都"), outputPath)
                     Find(Of Button)(form, "buttonSearch").PerformClick()
@@ -38,11 +38,11 @@ Public Class SearchTests
     <Fact>
     Public Sub RejectedBatchShowsTheServerMessageAndTheRunGoesOn()
         StartStub()
-        Dim outputPath = NewOutputPath()
+        Dim outputPath = NewCsvPath()
         Dim results As String() = Nothing
         ' The user "slow" may search once in 3 seconds, so the second run's first batch comes too soon.
         RunForm(Sub(form)
-                    Fill(form, "slow", "slow123", WriteInput("山田,東京都"), NewOutputPath())
+                    Fill(form, "slow", "slow123", WriteInput("山田,東京都"), NewCsvPath())
                     Find(Of Button)(form, "buttonSearch").PerformClick()
                     Using second As New MainForm()
                         second.Show()
@@ -62,7 +62,7 @@ Public Class SearchTests
         RunForm(Sub(form)
                     Dim button = Find(Of Button)(form, "buttonSearch")
                     Dim countDown = Find(Of Label)(form, "labelCountDown")
-                    Fill(form, "slow", "slow123", WriteInput("山田,東京都"), NewOutputPath())
+                    Fill(form, "slow", "slow123", WriteInput("山田,東京都"), NewCsvPath())
                     button.PerformClick()
                     Assert.False(button.Enabled)
 
