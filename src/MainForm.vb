@@ -126,10 +126,10 @@ Public Class MainForm
             message.AppendLine("通信エラーが発生しました。")
             message.AppendLine(ex.Message)
         Catch ex As Exception
-
+            message.AppendLine("検索中にエラーが発生しました。")
+            message.AppendLine(ex.Message)
         End Try
-        ' Any exception other than WebException ends the search and returns only the messages
-        ' gathered so far.
+        ' Any other exception ends the search too, and its message follows those gathered so far.
         Return message.ToString()
     End Function
 

@@ -36,6 +36,20 @@ Public Class SearchTests
     End Sub
 
     <Fact>
+    Public Sub AnErrorOtherThanCommunicationIsShownAndNoFileIsWritten()
+        Dim outputPath = NewCsvPath()
+        RunForm(Sub(form)
+                    Fill(form, "test", "test123", WriteInput("山田,東京都"), outputPath)
+                    Find(Of TextBox)(form, "textBoxAdminServerUrl").Text = "http://[bad/DCAdmin/OBVILIO.asmx"
+                    Find(Of Button)(form, "buttonSearch").PerformClick()
+                    Assert.Equal("検索中にエラーが発生しました。", Find(Of TextBox)(form, "textBoxResults").Lines.FirstOrDefault())
+
+                    Assert.Throws(Of InvalidOperationException)(Sub() ProgressDialog.Run(Sub() Throw New InvalidOperationException(), "検索中"))
+                End Sub)
+        Assert.False(File.Exists(outputPath))
+    End Sub
+
+    <Fact>
     Public Sub RejectedBatchShowsTheServerMessageAndTheRunGoesOn()
         StartStub()
         Dim outputPath = NewCsvPath()
