@@ -12,17 +12,17 @@ Public Partial Class ProgressDialog
       ' Captured on the calling UI thread, so the continuation (and Close) runs on that thread
       ' rather than on the worker.
       Dim scheduler = System.Threading.Tasks.TaskScheduler.FromCurrentSynchronizationContext()
-      Dim work = System.Threading.Tasks.Task.Factory.StartNew(New Action(Sub()
+      Dim work = System.Threading.Tasks.Task.Factory.StartNew(Sub()
                                                                 dialog.isRunning_ = True
                                                                 action()
-                                                              End Sub))
+                                                              End Sub)
       work.ContinueWith(Sub(notUse)
-                                                        ' Cleared before Close, since FormClosing cancels
-                                                        ' while it is set and ShowDialog would never return.
-                                                        ' This runs whether the action finished or threw.
-                                                        dialog.isRunning_ = False
-                                                        dialog.Close()
-                                                      End Sub, scheduler)
+                          ' Cleared before Close, since FormClosing cancels
+                          ' while it is set and ShowDialog would never return.
+                          ' This runs whether the action finished or threw.
+                          dialog.isRunning_ = False
+                          dialog.Close()
+                        End Sub, scheduler)
       dialog.ShowDialog()
       ' An exception thrown by the action is raised again here, to the caller.
       work.GetAwaiter().GetResult()
