@@ -117,8 +117,7 @@ Public Class MainForm
             ' This is stamped after the last batch whether or not any batch failed, and
             ' timerCalcWait counts GeoInterval from this time.
             user_.UpdateLastGCTime()
-            Dim wroteSuccess As Boolean = WriteItems(userSettings.OutputFilePath, items)
-            If Not wroteSuccess Then
+            If Not WriteItems(userSettings.OutputFilePath, items) Then
                 message.AppendLine("ファイルの書き込みに失敗しました。")
             End If
 
